@@ -47,6 +47,24 @@ Public Class frmscr
         AddHandler Load, AddressOf frmscr_Load
     End Sub
 
+    ''' <summary>
+    ''' Reads the scenes, FadeOut and the font saved by frmproperty, covers the screen, hides the
+    ''' pointer and starts tmrmain, whose first tick runs init.
+    ''' </summary>
+    Private Sub frmscr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        setheisa = ini.GetProfileBoolean("main", "heisa", True)
+        setheisa2 = ini.GetProfileBoolean("main", "heisa2", True)
+        tani = ini.GetProfileBoolean("main", "taniguchi", True)
+        tsu = ini.GetProfileBoolean("main", "tsuruya", True)
+        syou = ini.GetProfileBoolean("main", "syoushitsu", True)
+        fade = ini.GetProfileBoolean("main", "FadeOut", True)
+        lblmain.Font = New Font(ini.GetProfileString("main", "fontfamily", lblmain.Font.Name), ini.GetProfileInt("main", "fontsize", CInt(lblmain.Font.Size)))
+        Me.Bounds = Screen.PrimaryScreen.Bounds
+        lblmain.Dock = DockStyle.Fill
+        Cursor.Hide()
+        tmrmain.Start()
+    End Sub
+
     Private Sub frmscr_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         Static beforex As Integer = -1
         Static beforey As Integer = -1
