@@ -108,11 +108,11 @@ Public Class IniFileHandler
 
     ''' <summary>Returns the string value specified by KeyName within the Appname section in the INI-file.</summary>
     Default Public ReadOnly Property GetProfileString(ByVal AppName As String, ByVal KeyName As String, _
-            ByVal DefaultValue As String) As String
+            Optional ByVal DefaultValue As String = "") As String
         Get
             Dim i As Integer
             ' Values longer than 1023 characters come back cut to fit this buffer.
-            Dim sTemp As New Text.StringBuilder(1024)
+            Dim sTemp As New StringBuilder(1024)
             ' Get the string.
             i = GetPrivateProfileString(AppName, KeyName, DefaultValue, sTemp, sTemp.Capacity(), sIniFilePath)
             ' A missing key yields DefaultValue. StringBuilder marshaling stops at the first null
@@ -124,7 +124,7 @@ Public Class IniFileHandler
 
     ''' <summary>Returns the integer value specified by KeyName within the Appname section in the INI-file.</summary>
     Public ReadOnly Property GetProfileInt(ByVal AppName As String, ByVal KeyName As String, _
-            ByVal DefaultValue As Integer) As Integer
+            Optional ByVal DefaultValue As Integer = 0) As Integer
         Get
             Dim i As Integer
             ' Get the value.
@@ -140,7 +140,7 @@ Public Class IniFileHandler
     Public ReadOnly Property GetProfileBoolean(ByVal AppName As String, ByVal KeyName As String, _
             ByVal DefaultValue As Boolean) As Boolean
         Get
-            Dim sTemp As New Text.StringBuilder(1024)
+            Dim sTemp As New StringBuilder(1024)
             Dim i As Integer
             Dim sVal As String
             ' The default goes in as text, so a missing key passes through the same test below.
@@ -169,7 +169,7 @@ Public Class IniFileHandler
     Public ReadOnly Property GetProfileColor(ByVal AppName As String, ByVal KeyName As String, _
             ByVal DefaultValue As Color) As Color
         Get
-            Dim sTemp As New Text.StringBuilder(1024)
+            Dim sTemp As New StringBuilder(1024)
             ' Get the value.
             Try
                 ' ToHtml gives a color name or #RRGGBB that FromHtml reads back, so a missing key
