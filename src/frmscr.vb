@@ -309,8 +309,8 @@ Public Class frmscr
                 Select Case rannum
                     ' And-ing with CInt of a Boolean keeps the upper bound when the flag is True
                     ' (-1, all bits set) and makes it 0 when False. That empties any range
-                    ' starting above 0.
-                    Case 0 To &H9 And CInt(tani)
+                    ' starting above 0; the first starts at 1 + CInt(tani), 1 when tani is False.
+                    Case 1 + CInt(tani) To &H9 And CInt(tani)
                         TYPESTR = TANIGUCH
                     Case &HA To &H13 And CInt(tsu)
                         TYPESTR = TSURUYA
