@@ -19,6 +19,9 @@ Public Class FrmpropertyTests
         End Using
     End Sub
 
+    ' The Application.ProductVersion that the program's own code sees.
+    Private Shared ReadOnly ProgramVersion As String = GetType(frmproperty).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyInformationalVersionAttribute), False).Cast(Of Reflection.AssemblyInformationalVersionAttribute)().Single().InformationalVersion
+
     <Fact>
     Public Sub OkWritesEveryKeyAndTicksChkmovWhenNoSceneIsTicked()
         WriteSettings("[main]", "heisa=False", "heisa2=False", "yuki=False", "taniguchi=False", "tsuruya=False",
@@ -30,7 +33,7 @@ Public Class FrmpropertyTests
         End Using
         Assert.Equal("[main]" & vbLf & "heisa=True" & vbLf & "heisa2=False" & vbLf & "yuki=False" & vbLf & "taniguchi=False" & vbLf &
                      "tsuruya=False" & vbLf & "syoushitsu=True" & vbLf & "FadeOut=False" & vbLf & "fontfamily=IPAGothic" & vbLf &
-                     "fontsize= 16" & vbLf & "[Ver]" & vbLf & "no=" & Application.ProductVersion & vbLf, ReadSettings())
+                     "fontsize= 16" & vbLf & "[Ver]" & vbLf & "no=" & ProgramVersion & vbLf, ReadSettings())
     End Sub
 
     <Fact>
