@@ -69,12 +69,10 @@ static int find_value(const char *app, const char *key, const char *file, char *
 int GetPrivateProfileStringA(const char *app, const char *key, const char *def, char *buf,
                              int size, const char *file)
 {
-    char value[LINE_MAX_LEN];
     if (size <= 0)
         return 0;
-    if (!find_value(app, key, file, value, sizeof value))
-        snprintf(value, sizeof value, "%s", def == NULL ? "" : def);
-    snprintf(buf, (size_t)size, "%s", value);
+    if (!find_value(app, key, file, buf, (size_t)size))
+        snprintf(buf, (size_t)size, "%s", def == NULL ? "" : def);
     return (int)strlen(buf);
 }
 
