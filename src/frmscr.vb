@@ -20,7 +20,8 @@ Public Class frmscr
     Dim waittime As Integer = 100
     Dim tmpwait As Integer = 100
     ''' <summary>
-    ''' Prefix of the last typed entry; a "-" entry overwrites earlier text only while this is "-".
+    ''' Prefix of the last typed entry since a clear; a "-" entry overwrites earlier text only while
+    ''' this is "-".
     ''' </summary>
     Dim brflg2 As String = ""
     Dim Spacelng As String = ""
@@ -205,8 +206,8 @@ Public Class frmscr
                 cur = "_"
                 tmrblink.Start()
                 ' Consecutive "-" entries rewrite the same text. After "-abc", sublength is 3, so
-                ' "-xy" removes "abc" and leaves "xy". Only "+" and "/" change brflg2, so other
-                ' commands between them keep the chain.
+                ' "-xy" removes "abc" and leaves "xy". Only "+", "/" and a clear change brflg2, so
+                ' other commands between them keep the chain.
                 If brflg2 <> "-" Then
                     sublength = 0
                     If brflg Then
@@ -342,6 +343,7 @@ Public Class frmscr
         fadecnt = 0
         lblmain.ForeColor = Color.FromArgb(colorn(0), colorn(0), colorn(0))
         brflg = True
+        brflg2 = ""
         clsflg = False
     End Sub
     Sub fadeout(ByVal timerint As Integer)

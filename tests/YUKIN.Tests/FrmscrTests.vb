@@ -63,11 +63,14 @@ Public Class FrmscrTests
 
     <Fact>
     Public Sub DashRunRewritesOnlyItsOwnText()
-        Using scr As frmscr = ShowScript("+a", "-bc", "-d", "*10", "-e")
+        Using scr As frmscr = ShowScript("+a", "-bc", "-d", "*10", "-e", "%1", "-f")
             Tick(scr, 3)
             Assert.Equal("a" & vbNewLine & "bc", Typed(scr))
             Tick(scr, 3)
             Assert.Equal("a" & vbNewLine & "e", Typed(scr))
+            ' A clear ends the run: the next "-" entry starts on the empty screen.
+            Tick(scr, 2)
+            Assert.Equal("f", Typed(scr))
         End Using
     End Sub
 
