@@ -83,9 +83,11 @@ Public Class frmscr
             atflg = False
             maintext = "緊急脱出プログラム起動確認"
             breakch = Now()
-            ' Halts the script so the countdown alone writes maintext. Its first tick comes after
-            ' 2000 ms, the rest every 20 ms.
+            ' Halts the script, and a "%" fade that would restart it, so the countdown alone writes
+            ' maintext, in the unfaded gray. Its first tick comes after 2000 ms, the rest every 20 ms.
             tmrmain.Stop()
+            tmrFade.Stop()
+            lblmain.ForeColor = Color.FromArgb(colorn(0), colorn(0), colorn(0))
             tmrbreakch.Interval = 2000
             tmrbreakch.Start()
         Else
