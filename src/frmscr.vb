@@ -81,13 +81,14 @@ Public Class frmscr
         ' it, closes the form.
         If atflg AndAlso e.KeyCode = Keys.Enter Then
             atflg = False
+            ' Clears the screen as "%" does, which also sets back the gray a fade has lowered.
+            cls()
             maintext = "緊急脱出プログラム起動確認"
             breakch = Now()
             ' Halts the script, and a "%" fade that would restart it, so the countdown alone writes
-            ' maintext, in the unfaded gray. Its first tick comes after 2000 ms, the rest every 20 ms.
+            ' maintext. Its first tick comes after 2000 ms, the rest every 20 ms.
             tmrmain.Stop()
             tmrFade.Stop()
-            lblmain.ForeColor = Color.FromArgb(colorn(0), colorn(0), colorn(0))
             tmrbreakch.Interval = 2000
             tmrbreakch.Start()
         Else
