@@ -8,7 +8,7 @@ Public Class frmproperty
     Private iniver As String
     Private flg As Boolean = False
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmproperty_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim result As String
         result = ini.GetProfileString("main", "fontfamily")
         setfont = result
