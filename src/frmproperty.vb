@@ -9,31 +9,22 @@ Public Class frmproperty
     Private flg As Boolean = False
 
     Private Sub frmproperty_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim result As String
-        result = ini.GetProfileString("main", "fontfamily")
-        setfont = result
-        result = ini.GetProfileInt("main", "fontsize")
-        setfontsize = result
+        setfont = ini.GetProfileString("main", "fontfamily")
+        setfontsize = ini.GetProfileInt("main", "fontsize")
 
         ' Each flag must hold text that CBool accepts, such as the "True" or "False" that
         ' btnOK_Click writes with CStr.
-        result = ini.GetProfileString("main", "heisa")
-        chkmov.Checked = CBool(result)
+        chkmov.Checked = CBool(ini.GetProfileString("main", "heisa"))
 
-        result = ini.GetProfileString("main", "heisa2")
-        chkasc.Checked = CBool(result)
+        chkasc.Checked = CBool(ini.GetProfileString("main", "heisa2"))
 
-        result = ini.GetProfileString("main", "yuki")
-        chkspl.Checked = CBool(result)
+        chkspl.Checked = CBool(ini.GetProfileString("main", "yuki"))
 
-        result = ini.GetProfileString("main", "taniguchi")
-        chktani.Checked = CBool(result)
+        chktani.Checked = CBool(ini.GetProfileString("main", "taniguchi"))
 
-        result = ini.GetProfileString("main", "tsuruya")
-        chktsu.Checked = CBool(result)
+        chktsu.Checked = CBool(ini.GetProfileString("main", "tsuruya"))
 
-        result = ini.GetProfileString("main", "syoushitsu")
-        chksyou.Checked = CBool(result)
+        chksyou.Checked = CBool(ini.GetProfileString("main", "syoushitsu"))
 
         ' The label shows the version that last saved these settings. The tooltip shows the
         ' running version.
@@ -42,8 +33,7 @@ Public Class frmproperty
             iniver = "0.0.0.0"
         End If
 
-        result = ini.GetProfileString("main", "FadeOut")
-        chkfade.Checked = CBool(result)
+        chkfade.Checked = CBool(ini.GetProfileString("main", "FadeOut"))
 
         lblVer.Text = "Ver." & iniver
         ttpver.SetToolTip(lblVer, Application.ProductVersion)
