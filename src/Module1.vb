@@ -3,7 +3,6 @@ Module Module1
     <STAThread()> _
     Sub Main(ByVal args() As String)
         Application.EnableVisualStyles()
-        Dim seikatsu As Boolean = False
         If PrevInstance() Then
             Return
         End If
