@@ -119,12 +119,12 @@ Public Class frmscr
 
         ' Polls the global pointer too, so movement counts even when no MouseMove reaches the
         ' form. The first tick only records the position.
-        Static beforen As Integer = -1
-        Static beforem As Integer = -1
-        If beforen = -1 And beforem = -1 Then
-            beforen = MousePosition.X
-            beforem = MousePosition.Y
-        ElseIf beforen <> MousePosition.X Or beforem <> MousePosition.Y Then
+        Static beforex As Integer = -1
+        Static beforey As Integer = -1
+        If beforex = -1 And beforey = -1 Then
+            beforex = MousePosition.X
+            beforey = MousePosition.Y
+        ElseIf beforex <> MousePosition.X Or beforey <> MousePosition.Y Then
             closefa.Start()
         End If
     End Sub
