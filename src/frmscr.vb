@@ -299,7 +299,7 @@ Public Class frmscr
         cur = ""
         Dim ran As Random = New Random()
         Dim rannum As Integer
-        Dim ran2 As Integer = 0
+        Dim rancnt As Integer = 0
         ' Reset to NullType so the loop can tell by reference whether any draw picked a script.
         ' After 15 misses, BAG is used.
         TYPESTR = NullType
@@ -328,8 +328,8 @@ Public Class frmscr
                     Case &H46 To &H63 And CInt(setheisa2)
                         TYPESTR = TYPESTR1
                 End Select
-                ran2 += 1
-            Loop While TYPESTR Is NullType And ran2 < 15
+                rancnt += 1
+            Loop While TYPESTR Is NullType And rancnt < 15
             If TYPESTR Is NullType Then
                 TYPESTR = BAG
             End If
