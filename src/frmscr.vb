@@ -314,18 +314,18 @@ Public Class frmscr
                     ' And-ing with CInt of a Boolean keeps the upper bound when the flag is True
                     ' (-1, all bits set) and makes it 0 when False. That empties any range
                     ' starting above 0; the first starts at 1 + CInt(tani), 1 when tani is False.
-                    Case 1 + CInt(tani) To &H9 And CInt(tani)
+                    Case 1 + CInt(tani) To 9 And CInt(tani)
                         TYPESTR = TANIGUCH
-                    Case &HA To &H13 And CInt(tsu)
+                    Case 10 To 19 And CInt(tsu)
                         TYPESTR = TSURUYA
-                    Case &H14 To &H27 And CInt(syouflg) And CInt(syou)
+                    Case 20 To 39 And CInt(syouflg) And CInt(syou)
                         TYPESTR = TYPESTR3
                         ' syouflg is never set back to True, so TYPESTR3 plays at most once per
                         ' form instance.
                         syouflg = False
-                    Case &H28 To &H45 And CInt(setheisa)
+                    Case 40 To 69 And CInt(setheisa)
                         TYPESTR = TYPESTR0
-                    Case &H46 To &H63 And CInt(setheisa2)
+                    Case 70 To 99 And CInt(setheisa2)
                         TYPESTR = TYPESTR1
                 End Select
                 rancnt += 1
