@@ -110,11 +110,10 @@ Public Class IniFileHandler
     Default Public ReadOnly Property GetProfileString(ByVal AppName As String, ByVal KeyName As String, _
             Optional ByVal DefaultValue As String = "") As String
         Get
-            Dim i As Integer
             ' Values longer than 1023 characters come back cut to fit this buffer.
             Dim sTemp As New StringBuilder(1024)
             ' Get the string.
-            i = GetPrivateProfileString(AppName, KeyName, DefaultValue, sTemp, sTemp.Capacity(), sIniFilePath)
+            GetPrivateProfileString(AppName, KeyName, DefaultValue, sTemp, sTemp.Capacity(), sIniFilePath)
             ' A missing key yields DefaultValue. StringBuilder marshaling stops at the first null
             ' character. So the null-separated name lists returned when AppName or KeyName is
             ' Nothing come back as their first entry only.
@@ -126,12 +125,9 @@ Public Class IniFileHandler
     Public ReadOnly Property GetProfileInt(ByVal AppName As String, ByVal KeyName As String, _
             Optional ByVal DefaultValue As Integer = 0) As Integer
         Get
-            Dim i As Integer
-            ' Get the value.
-            i = GetPrivateProfileInt(AppName, KeyName, DefaultValue, sIniFilePath)
-            ' A missing key gives DefaultValue. A value that does not start with digits gives 0;
-            ' leading digits are read, so "12abc" gives 12.
-            Return i
+            ' Get the value. A missing key gives DefaultValue. A value that does not start with
+            ' digits gives 0; leading digits are read, so "12abc" gives 12.
+            Return GetPrivateProfileInt(AppName, KeyName, DefaultValue, sIniFilePath)
         End Get
     End Property
 
@@ -141,13 +137,12 @@ Public Class IniFileHandler
             ByVal DefaultValue As Boolean) As Boolean
         Get
             Dim sTemp As New StringBuilder(1024)
-            Dim i As Integer
             Dim sVal As String
             ' The default goes in as text, so a missing key passes through the same test below.
             If DefaultValue = True Then
-                i = GetPrivateProfileString(AppName, KeyName, "TRUE", sTemp, sTemp.Capacity, sIniFilePath)
+                GetPrivateProfileString(AppName, KeyName, "TRUE", sTemp, sTemp.Capacity, sIniFilePath)
             Else
-                i = GetPrivateProfileString(AppName, KeyName, "FALSE", sTemp, sTemp.Capacity, sIniFilePath)
+                GetPrivateProfileString(AppName, KeyName, "FALSE", sTemp, sTemp.Capacity, sIniFilePath)
             End If
 
             sVal = sTemp.ToString.ToUpper
@@ -175,7 +170,7 @@ Public Class IniFileHandler
                 ' ToHtml gives a color name or #RRGGBB that FromHtml reads back, so a missing key
                 ' returns DefaultValue. The alpha channel is not kept.
                 Dim sDefault As String = ColorTranslator.ToHtml(DefaultValue)
-                Dim i As Integer = GetPrivateProfileString(AppName, KeyName, sDefault, sTemp, sTemp.Capacity(), sIniFilePath)
+                GetPrivateProfileString(AppName, KeyName, sDefault, sTemp, sTemp.Capacity(), sIniFilePath)
                 ' An empty value yields Color.Empty, not DefaultValue. Only text that FromHtml
                 ' cannot parse reaches the Catch.
                 Return ColorTranslator.FromHtml(sTemp.ToString)
@@ -188,20 +183,15 @@ Public Class IniFileHandler
     ''' <summary>Writes the string Value to the INI file with the specified keyname and AppName.</summary>
     Public Sub SetProfileString(ByVal AppName As String, ByVal KeyName As String, ByVal Value As String)
         ' The API result is discarded, so callers get no sign of a failed write.
-        Dim i As Integer
         ' Write the string.
-        i = WritePrivateProfileString(AppName, KeyName, Value, sIniFilePath)
+        WritePrivateProfileString(AppName, KeyName, Value, sIniFilePath)
     End Sub
 
     ''' <summary>Writes the integer Value to the INI file with the specified keyname and AppName.</summary>
     Public Sub SetProfileInt(ByVal AppName As String, ByVal KeyName As String, ByVal Value As Integer)
-        Dim i As Integer
-        ' Write the string.
-        Dim val As String
-        ' Str puts a leading space before non-negative numbers: 42 is written as " 42", and -42 as
-        ' "-42".
-        val = Str(Value)
-        i = WritePrivateProfileString(AppName, KeyName, val, sIniFilePath)
+        ' Write the string. Str puts a leading space before non-negative numbers: 42 is written as
+        ' " 42", and -42 as "-42".
+        WritePrivateProfileString(AppName, KeyName, Str(Value), sIniFilePath)
     End Sub
 
     ''' <summary>Gets the full path and filename of the initialization file with which which this object was instantiated.</summary>
