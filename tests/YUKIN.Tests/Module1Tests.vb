@@ -50,7 +50,9 @@ Public Class Module1Tests
     <Fact>
     Public Sub SettingsSwitchPicksAFontAndSavesOnOk()
         WriteSettings(("[main]|yuki=True|" & AllScenesOff & "|fontfamily=IPAGothic|fontsize=16").Split("|"c))
-        Dim family As String = FontFamily.GenericMonospace.Name
+        ' Mono's FontDialog lists fixed-pitch fonts only by its own test, so the pick keeps the
+        ' family the dialog shows and changes the size.
+        Dim family As String = Nothing
         Dim shown As String = Nothing
         RunMain({"/c:123"}, Sub(forms)
                                 Dim top As Form = forms.Last()
@@ -63,7 +65,9 @@ Public Class Module1Tests
                                                                           Raise(top, "btnOK_Click")
                                                                       End Sub))
                                 ElseIf TypeOf top IsNot frmproperty Then
-                                    DirectCast(GetMember(forms.First(), "FontDialog1"), FontDialog).Font = New Font(family, 14)
+                                    Dim dialog As FontDialog = DirectCast(GetMember(forms.First(), "FontDialog1"), FontDialog)
+                                    family = dialog.Font.Name
+                                    dialog.Font = New Font(family, 14)
                                     DirectCast(top.AcceptButton, Button).PerformClick()
                                 End If
                             End Sub)
